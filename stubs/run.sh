@@ -6,7 +6,7 @@ set -e
 stubs=$(cd "$(dirname "$0")" && pwd)
 dotnet build -nologo -v q "$stubs/mono-webkit"
 dotnet build -nologo -v q "$stubs/converter"
-port=${CONVERTER_PORT:-8765}
+port=8765
 mono "$stubs/converter/bin/Debug/net48/converter.exe" "$port" &
 converter=$!
 trap 'kill $converter' EXIT
