@@ -8,9 +8,9 @@ Public Class Form1
         Dim query() As String
 
         query = Url.Split("=")
-        ' The prefix must match one of these four exactly, including case.
-        If query(0) = "https://www.youtube.com/watch?v" Or query(0) = "http://www.youtube.com/watch?v" Or _
-           query(0) = "https://youtube.com/watch?v" Or query(0) = "http://youtube.com/watch?v" Then
+        ' The prefix must match one of these four exactly, including case, and be followed by an equals sign.
+        If query.Length > 1 And (query(0) = "https://www.youtube.com/watch?v" Or query(0) = "http://www.youtube.com/watch?v" Or _
+           query(0) = "https://youtube.com/watch?v" Or query(0) = "http://youtube.com/watch?v") Then
             WebBrowser1.Navigate("http://www.youtubeinmp4.com/redirect.php?video=" + query(1))
             Button1.Text = "Please wait.."
             ' Stays disabled until one of the three browser events below restores it.

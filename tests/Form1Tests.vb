@@ -68,13 +68,13 @@ Public Class Form1Tests
             Next
             System.IO.File.Delete("prefix.mp4")
             Assert.Empty(boxes)
-            For Each url In {"HTTPS://www.youtube.com/watch?v=abc123", ""}
+            For Each url In {"HTTPS://www.youtube.com/watch?v=abc123", "https://www.youtube.com/watch?v", ""}
                 form.Controls("TextBox1").Text = url
                 button.PerformClick()
                 Assert.Equal("Download", button.Text)
                 Assert.True(button.Enabled)
             Next
-            Assert.Equal({"Youtube Downloader", "Youtube Downloader"}, boxes)
+            Assert.Equal({"Youtube Downloader", "Youtube Downloader", "Youtube Downloader"}, boxes)
         End Using
     End Sub
 End Class
